@@ -55,7 +55,6 @@ Public Class frmMain
     End Sub
 
     Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        loadSetting()
         For i As Single = 0 To 59
             If i < 10 Then
                 ' Values below ten are padded to two digits so the "at" branch builds an
@@ -72,6 +71,7 @@ Public Class frmMain
                 cmbHours.Items.Add(i)
             End If
         Next
+        loadSetting()
     End Sub
 
     Private Sub lblBrowse_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblBrowse.Click
@@ -94,6 +94,10 @@ Public Class frmMain
         strFileLaunch = txtFilePath.Text
     End Sub
 
+
+    Private Sub cmdTest_MouseDown(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+        mouse_offset = New Point(-e.X, -e.Y)
+    End Sub
 
     Private Sub cmdTest_MouseMove(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblBar.MouseMove
         If e.Button = System.Windows.Forms.MouseButtons.Left Then
@@ -182,16 +186,16 @@ Public Class frmMain
     End Sub
 
     Private Sub picDock_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picDock.MouseEnter
-        picDock.Image = imgLstButtons.Images.Item(3)
+        picDock.Image = imgLstButtons.Images.Item(1)
     End Sub
 
     ''' <summary>
     ''' Also handles Click so the dock button returns to its normal image before the form hides.
-    ''' Images 2 and 3 are the dock button's normal and hover states, and 0 and 1 belong to the
+    ''' Images 0 and 1 are the dock button's normal and hover states, and 2 and 3 belong to the
     ''' close button.
     ''' </summary>
     Private Sub picDock_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picDock.MouseLeave, picDock.Click
-        picDock.Image = imgLstButtons.Images.Item(2)
+        picDock.Image = imgLstButtons.Images.Item(0)
     End Sub
 
     Private Sub picClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picClose.Click
@@ -199,12 +203,12 @@ Public Class frmMain
     End Sub
 
     Private Sub picClose_MouseEnter(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picClose.MouseEnter
-        picClose.Image = imgLstButtons.Images.Item(1)
+        picClose.Image = imgLstButtons.Images.Item(3)
     End Sub
 
     Private Sub picClose_MouseLeave(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles picClose.MouseLeave
         Try
-            picClose.Image = imgLstButtons.Images.Item(0)
+            picClose.Image = imgLstButtons.Images.Item(2)
         Catch ex As Exception
 
         End Try
@@ -428,7 +432,7 @@ Public Class frmMain
         Return strDiff
     End Function
 
-    Private Sub lblAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblAbout.Click
+    Private Sub lblAbout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lblAbout.Click, mnuAbout.Click
         frmAbout.ShowDialog()
     End Sub
 
