@@ -235,6 +235,8 @@ Public Class frmMain
 
 
     Private Sub mnuExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuExit.Click
+        ' Mono crashes on exit while a tray icon is still shown, so the icon goes first.
+        nfIcon.Visible = False
         Me.Close()
     End Sub
 

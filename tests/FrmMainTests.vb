@@ -194,7 +194,7 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub TrayDocksShowsAndArmsFromItsMenu()
+    Public Sub TrayDocksShowsArmsAndExitsFromItsMenu()
         Using frm As frmMain = NewForm()
             frm.rbtnIn.Checked = True
             frm.txtMinutes.Text = "5"
@@ -211,7 +211,10 @@ Public Class FrmMainTests
             AssertArmed(frm, True)
             Raise(frm.picDock, "OnClick", EventArgs.Empty)
             Assert.Equal("Shutdown Timer : Schedule:" & Now.AddMinutes(5).ToString("HH:mm"), frm.nfIcon.Text.Substring(0, 31))
-            frm.mnuShow.PerformClick()
+
+            frm.mnuExit.PerformClick()
+            Assert.True(frm.IsDisposed)
+            Assert.False(frm.nfIcon.Visible)
         End Using
     End Sub
 
