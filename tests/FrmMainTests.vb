@@ -135,6 +135,8 @@ Public Class FrmMainTests
             Next
         End Using
 
+        ' Arming takes a moment: start early enough in the minute that the alarm second is still ahead.
+        Pump(Function() Now.Second < 55, 6)
         Dim alarm As DateTime = Now.AddMinutes(1)
         Dim forms As New List(Of frmMain)
         For Each choose As Action(Of frmMain) In {
