@@ -35,10 +35,10 @@ Public Class frmMain
             End If
         End If
         If blnTimeSet Then
-            ' The alarm fires on an exact string match of "HH:mm:ss". Substring(11, 8) assumes
-            ' Now.ToString gives a ten-character date, a space and a 24-hour time. AlarmTime
-            ' builds its value the same way, so both sides must change together.
-            Dim strTimeNow As String = Now.ToString
+            ' The alarm fires on an exact string match of "HH:mm:ss". The invariant culture gives a
+            ' ten-character date, a space and a 24-hour time whatever the regional settings, so
+            ' Substring(11, 8) is the time. AlarmTime builds its value the same way.
+            Dim strTimeNow As String = Now.ToString(Globalization.CultureInfo.InvariantCulture)
             strTimeNow = strTimeNow.Substring(11, 8)
             lblTimeLeft.Text = TimeDifference()
             If strTimeNow = strAlarmTime Then
@@ -172,12 +172,14 @@ Public Class frmMain
         Dim regkey As RegistryKey
         regkey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
         regkey.SetValue(name, path)
+        regkey.Close()
     End Sub
     Private Sub RemoveRegKey(ByVal name As String, ByVal path As String)
         Dim regkey As RegistryKey
         regkey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
         ' Passing False makes deleting an absent value a no-op instead of an exception.
         regkey.DeleteValue(name, False)
+        regkey.Close()
     End Sub
 
 
@@ -314,7 +316,7 @@ Public Class frmMain
     End Sub
 
     Private Sub mnuActivate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuActivate.Click
-        TimeSettings(True)
+        picActivate_Click(sender, e)
     End Sub
 
     Private Sub mnuDeactivate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuDeactivate.Click
@@ -326,13 +328,13 @@ Public Class frmMain
             Case "in"
                 Dim dtmDateTime As DateTime = Now()
                 Dim intMins As String = CType(txtMinutes.Text, Integer)
-                Dim strTimeNow As String = dtmDateTime.ToString
+                Dim strTimeNow As String = dtmDateTime.ToString(Globalization.CultureInfo.InvariantCulture)
                 strTimeNow = strTimeNow.Substring(11, 8)
                 Dim tspanMinsFromNow As New TimeSpan(0, intMins, 0)
-                ' Assigning the DateTime to a String formats it, so Substring(11, 8) keeps only
-                ' the time of day. Passing midnight works: 23:30:15 plus 90 minutes gives
-                ' "01:00:15", matched when the clock next reads that.
-                Dim dtmTimeAdded As String = dtmDateTime.Add(tspanMinsFromNow)
+                ' Formatted as in tmrTime_Tick, so Substring(11, 8) keeps only the time of day.
+                ' Passing midnight works: 23:30:15 plus 90 minutes gives "01:00:15", matched when
+                ' the clock next reads that.
+                Dim dtmTimeAdded As String = dtmDateTime.Add(tspanMinsFromNow).ToString(Globalization.CultureInfo.InvariantCulture)
                 AlarmTime = dtmTimeAdded.Substring(11, 8)
                 strAlarmTime = AlarmTime
                 dtmTimeAdded = AlarmTime.Replace(":", "")
@@ -426,9 +428,11 @@ Public Class frmMain
             strsecs = strAlarmCountdown.Substring(6, 2)
         End If
 
-        ' Both times fall on today's date, and removing the sign makes the difference an absolute
-        ' gap. For example, now 10:00:00 and alarm 10:45:30 give "00:45:30".
+        ' An alarm time earlier than now falls on tomorrow, as the tick next matches it then, and
+        ' removing the sign gives the time left. For example, now 10:00:00 and alarm 10:45:30 give
+        ' "00:45:30", and now 23:30:00 and alarm 01:00:00 give "01:30:00".
         Dim dtmFuture As DateTime = New DateTime(Now.Year, Now.Month, Now.Day, CInt(strHours), CInt(strmins), CInt(strsecs))
+        If dtmFuture < dtmNow2 Then dtmFuture = dtmFuture.AddDays(1)
         Dim tsdiffoftwodates As TimeSpan = dtmNow2.Subtract(dtmFuture)
         Dim strDiff = tsdiffoftwodates.ToString.Replace("-", "")
         Return strDiff

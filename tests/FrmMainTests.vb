@@ -1,6 +1,7 @@
 ''' <summary>
-''' One test a job of the main form, driven through its own controls. The README's test command
-''' runs them with LC_ALL=C and the stand-ins of stubs/ (Shutdown on PATH, ALSA_CONFIG_PATH).
+''' One test a job of the main form, driven through its own controls, under regional settings with
+''' a short date and a 12-hour clock. The README's test command runs them with the stand-ins of
+''' stubs/ (Shutdown on PATH, ALSA_CONFIG_PATH).
 ''' </summary>
 Public Class FrmMainTests
 
@@ -11,6 +12,10 @@ Public Class FrmMainTests
     Public Sub New()
         ' The Run key always exists on Windows; Mono's registry starts without it.
         Registry.CurrentUser.CreateSubKey(RunKey).Close()
+        Dim culture As Globalization.CultureInfo = CType(Globalization.CultureInfo.InvariantCulture.Clone, Globalization.CultureInfo)
+        culture.DateTimeFormat.ShortDatePattern = "d/M/yy"
+        culture.DateTimeFormat.LongTimePattern = "h:mm:ss tt"
+        Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
     Private Shared Sub Activate(ByVal frm As frmMain)
@@ -71,22 +76,26 @@ Public Class FrmMainTests
     End Sub
 
     <Fact>
-    Public Sub AtNeedsBothListsThenCountsDownToThatTime()
+    Public Sub AtNeedsBothListsThenCountsDownToThatTimeTodayOrTomorrow()
         Using frm As frmMain = NewForm()
             frm.rbtnAt.Checked = True
             frm.rbtnLogoff.Checked = True
-            Dim target As DateTime = Now.AddMinutes(90)
-            frm.cmbHours.Text = target.ToString("HH")
+            frm.cmbHours.Text = "12"
             frm.cmbMins.SelectedIndex = -1
             Assert.True(DialogShown("Error", Sub() Activate(frm)))
             AssertArmed(frm, False)
 
-            frm.cmbMins.Text = target.ToString("mm")
-            Activate(frm)
-            AssertArmed(frm, True)
-            Pump(Function() frm.lblTimeLeft.Text <> "00:00:00", 3)
-            Dim expected As TimeSpan = (Today.AddHours(target.Hour).AddMinutes(target.Minute) - Now).Duration
-            Assert.InRange(TimeSpan.Parse(frm.lblTimeLeft.Text).TotalSeconds, expected.TotalSeconds - 2, expected.TotalSeconds + 2)
+            For Each minutes As Integer In {90, -90}
+                Dim target As DateTime = Now.AddMinutes(minutes)
+                frm.cmbHours.Text = target.ToString("HH")
+                frm.cmbMins.Text = target.ToString("mm")
+                Activate(frm)
+                AssertArmed(frm, True)
+                Pump(Function() frm.lblTimeLeft.Text <> "00:00:00", 3)
+                Dim alarm As DateTime = target.Date.AddHours(target.Hour).AddMinutes(target.Minute).AddDays(If(minutes < 0, 1, 0))
+                Assert.InRange(TimeSpan.Parse(frm.lblTimeLeft.Text).TotalSeconds, (alarm - Now).TotalSeconds - 2, (alarm - Now).TotalSeconds + 2)
+                frm.mnuDeactivate.PerformClick()
+            Next
         End Using
     End Sub
 
@@ -209,6 +218,10 @@ Public Class FrmMainTests
             Assert.True(frm.Visible)
             Assert.False(frm.nfIcon.Visible)
 
+            frm.txtMinutes.Text = ""
+            Assert.True(DialogShown("Error", Sub() frm.mnuActivate.PerformClick()))
+            AssertArmed(frm, False)
+            frm.txtMinutes.Text = "5"
             frm.mnuActivate.PerformClick()
             AssertArmed(frm, True)
             Raise(frm.picDock, "OnClick", EventArgs.Empty)
