@@ -345,21 +345,28 @@ Public Class frmMain
     End Function
 
     Sub RunAction(ByVal strAction As String)
-        Select Case strAction
-            Case "shutdown"
-                Shell("Shutdown /s -t 00")
-            Case "logoff"
-                Shell("Shutdown /l -t 00")
-            Case "restart"
-                Shell("Shutdown /r -t 00")
-            Case "playwav"
-                ' Play returns at once and the sound continues in the background while
-                ' TimeSettings resets the form.
-                My.Computer.Audio.Play(strFileLaunch)
-            Case "runfile"
-                ' The quotes keep a path containing spaces as one program name.
-                Shell("""" & strFileLaunch & """", AppWinStyle.NormalFocus)
-        End Select
+        Try
+            Select Case strAction
+                Case "shutdown"
+                    Shell("Shutdown /s -t 00")
+                Case "logoff"
+                    Shell("Shutdown /l -t 00")
+                Case "restart"
+                    Shell("Shutdown /r -t 00")
+                Case "playwav"
+                    ' Play returns at once and the sound continues in the background while
+                    ' TimeSettings resets the form.
+                    My.Computer.Audio.Play(strFileLaunch)
+                Case "runfile"
+                    ' The quotes keep a path containing spaces as one program name.
+                    Shell("""" & strFileLaunch & """", AppWinStyle.NormalFocus)
+            End Select
+        Catch ex As Exception
+            ' A missing or unplayable file is reported. The message box keeps ticking, so the
+            ' schedule is cleared first.
+            blnTimeSet = False
+            MessageBox.Show(ex.Message, "File Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
         ' Cleared before the next tick, so the same second, which still matches strAlarmTime,
         ' cannot run the action twice.
         blnTimeSet = False

@@ -153,19 +153,21 @@ Public Class FrmMainTests
                 Sub(frm As frmMain) frm.rbtnRestart.Checked = True,
                 Sub(frm As frmMain) frm.rbtnLogoff.Checked = True,
                 Sub(frm As frmMain) frm.rbtnRunfile.Checked = True,
-                Sub(frm As frmMain) frm.rbtnWav.Checked = True}
+                Sub(frm As frmMain) frm.rbtnWav.Checked = True,
+                Sub(frm As frmMain) frm.rbtnRunfile.Checked = True}
             Dim frm As frmMain = NewForm()
             frm.rbtnAt.Checked = True
             frm.cmbHours.Text = alarm.ToString("HH")
             frm.cmbMins.Text = alarm.ToString("mm")
             choose(frm)
-            frm.txtFilePath.Text = If(frm.rbtnWav.Checked, wav, script)
+            ' The last form's file is missing: it reports that and resets like the others.
+            frm.txtFilePath.Text = If(frm.rbtnWav.Checked, wav, If(forms.Count = 5, script & ".missing", script))
             Activate(frm)
             AssertArmed(frm, True)
             forms.Add(frm)
         Next
 
-        Pump(Function() forms.TrueForAll(Function(frm) frm.picActivate.Visible), 65)
+        Assert.True(DialogShown("File Error", Sub() Pump(Function() forms.TrueForAll(Function(frm) frm.picActivate.Visible), 65)))
         Pump(Function() File.Exists(ran) AndAlso File.Exists(SoundFile) AndAlso New FileInfo(SoundFile).Length > 0 _
                  AndAlso File.Exists(ShutdownLog) AndAlso File.ReadAllLines(ShutdownLog).Length >= 3, 10)
         Pump(Function() False, 2)
