@@ -16,7 +16,7 @@ Public Class frmMain
 
     Public Sub New()
         InitializeComponent()
-        AddHandler lblBar.MouseDown, AddressOf cmdTest_MouseDown
+        AddHandler lblBar.MouseDown, AddressOf lblBar_MouseDown
     End Sub
 
     ''' <summary>
@@ -95,11 +95,11 @@ Public Class frmMain
     End Sub
 
 
-    Private Sub cmdTest_MouseDown(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lblBar_MouseDown(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs)
         mouse_offset = New Point(-e.X, -e.Y)
     End Sub
 
-    Private Sub cmdTest_MouseMove(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblBar.MouseMove
+    Private Sub lblBar_MouseMove(ByVal Sender As System.Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lblBar.MouseMove
         If e.Button = System.Windows.Forms.MouseButtons.Left Then
             ' Sender is late-bound. The form moves to the cursor's screen position shifted by
             ' mouse_offset.
