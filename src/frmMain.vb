@@ -327,17 +327,14 @@ Public Class frmMain
         Select Case strMethod
             Case "in"
                 Dim dtmDateTime As DateTime = Now()
-                Dim intMins As String = CType(txtMinutes.Text, Integer)
-                Dim strTimeNow As String = dtmDateTime.ToString(Globalization.CultureInfo.InvariantCulture)
-                strTimeNow = strTimeNow.Substring(11, 8)
+                Dim intMins As Integer = CType(txtMinutes.Text, Integer)
                 Dim tspanMinsFromNow As New TimeSpan(0, intMins, 0)
                 ' Formatted as in tmrTime_Tick, so Substring(11, 8) keeps only the time of day.
                 ' Passing midnight works: 23:30:15 plus 90 minutes gives "01:00:15", matched when
                 ' the clock next reads that.
-                Dim dtmTimeAdded As String = dtmDateTime.Add(tspanMinsFromNow).ToString(Globalization.CultureInfo.InvariantCulture)
-                AlarmTime = dtmTimeAdded.Substring(11, 8)
+                Dim strTimeAdded As String = dtmDateTime.Add(tspanMinsFromNow).ToString(Globalization.CultureInfo.InvariantCulture)
+                AlarmTime = strTimeAdded.Substring(11, 8)
                 strAlarmTime = AlarmTime
-                dtmTimeAdded = AlarmTime.Replace(":", "")
             Case "at"
                 strAlarmTime = cmbHours.Text & ":" & cmbMins.Text & ":" & "00"
                 Return strAlarmTime
