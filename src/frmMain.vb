@@ -8,7 +8,6 @@ Public Class frmMain
     Dim blnSetPBarMax As Boolean = False
     Dim strAppName = "Shutdown Timer"
     Dim strAppExecPath = Application.ExecutablePath
-    Dim strAlarmCountdown As String = ""
     Dim strAction As String = ""
     Dim strAlarmTime As String = ""
     Dim blnDocked As Boolean = False
@@ -415,7 +414,7 @@ Public Class frmMain
         Dim dtmNow As DateTime = Now
         ' Milliseconds are dropped so the difference is whole seconds and TimeSpan.ToString prints
         ' no fraction.
-        Dim dtmNow2 As DateTime = New DateTime(dtmNow.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second)
+        Dim dtmNowWholeSeconds As DateTime = New DateTime(dtmNow.Year, Now.Month, Now.Day, Now.Hour, Now.Minute, Now.Second)
         Dim strmins = ""
         Dim strHours = ""
         Dim strsecs = ""
@@ -426,18 +425,17 @@ Public Class frmMain
             strHours = cmbHours.Text
             strsecs = 0
         Else
-            strAlarmCountdown = strAlarmTime
-            strHours = strAlarmCountdown.Substring(0, 2)
-            strmins = strAlarmCountdown.Substring(3, 2)
-            strsecs = strAlarmCountdown.Substring(6, 2)
+            strHours = strAlarmTime.Substring(0, 2)
+            strmins = strAlarmTime.Substring(3, 2)
+            strsecs = strAlarmTime.Substring(6, 2)
         End If
 
         ' An alarm time earlier than now falls on tomorrow, as the tick next matches it then, and
         ' removing the sign gives the time left. For example, now 10:00:00 and alarm 10:45:30 give
         ' "00:45:30", and now 23:30:00 and alarm 01:00:00 give "01:30:00".
         Dim dtmFuture As DateTime = New DateTime(Now.Year, Now.Month, Now.Day, CInt(strHours), CInt(strmins), CInt(strsecs))
-        If dtmFuture < dtmNow2 Then dtmFuture = dtmFuture.AddDays(1)
-        Dim tsdiffoftwodates As TimeSpan = dtmNow2.Subtract(dtmFuture)
+        If dtmFuture < dtmNowWholeSeconds Then dtmFuture = dtmFuture.AddDays(1)
+        Dim tsdiffoftwodates As TimeSpan = dtmNowWholeSeconds.Subtract(dtmFuture)
         Dim strDiff = tsdiffoftwodates.ToString.Replace("-", "")
         Return strDiff
     End Function
